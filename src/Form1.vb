@@ -159,7 +159,7 @@ Public Class Form1
     End Sub
 
     Private Sub Sensitivitiy_Scroll(sender As Object, e As ScrollEventArgs) Handles Sensitivitiy.Scroll
-        Sensitivity_lbl.Text = Int(Sensitivitiy.Value)
+        Sensitivity_lbl.Text = Sensitivitiy.Value
     End Sub
 
 
