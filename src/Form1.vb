@@ -100,7 +100,7 @@ Public Class Form1
     Private Sub IniMotionPlus_Click(sender As Object, e As System.EventArgs) Handles IniMotionPlus.Click
         wm.InitializeMotionPlus()
     End Sub
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As System.EventArgs) Handles Henkan_ck.CheckedChanged
+    Private Sub Henkan_ck_CheckedChanged(sender As Object, e As System.EventArgs) Handles Henkan_ck.CheckedChanged
 
     End Sub
     Private Sub calib_Click(sender As Object, e As System.EventArgs) Handles calib.Click
